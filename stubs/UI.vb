@@ -175,6 +175,7 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
                     results.Items.Add(New ListViewItem(BrowseResultsLayout.BrowseColumns.Select(Function(column) String.Format(column.FormatString, values)).ToArray()) With {.Tag = row})
                 End If
             Next
+            ' Sorting alone leaves Mono's Details view in the order the items were added.
             results.Sort()
         End Sub
     End Class
