@@ -1,5 +1,3 @@
-Imports BOSearching
-
 Public Class Form1Tests
 
     Shared Sub New()
