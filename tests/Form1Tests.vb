@@ -1,5 +1,8 @@
 Public Class Form1Tests
 
+    ' Where Form1 writes the where clause: the user's documents folder, which the user may write.
+    Private Shared ReadOnly WhereClauseFile As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "whereclause.txt")
+
     Shared Sub New()
         AppMain.LoadData()
     End Sub
@@ -18,7 +21,7 @@ Public Class Form1Tests
         Using form As New Form1()
             form.Show()
             Dim listed = Browse(form, "Sm", "J", "Brown , Julia May")
-            Assert.Equal("cust_LastName LIKE 'Sm%' AND cust_FirstName LIKE 'J%'", File.ReadAllText("c:\whereclause.txt"))
+            Assert.Equal("cust_LastName LIKE 'Sm%' AND cust_FirstName LIKE 'J%'", File.ReadAllText(WhereClauseFile))
             Assert.Equal({"Brown , Julia May", "Smith , John Adam"}, listed)
             Assert.Equal("julia.brown@example.com", form.Textbox1.Text)
         End Using
@@ -29,7 +32,7 @@ Public Class Form1Tests
         Using form As New Form1()
             form.Show()
             Dim listed = Browse(form, "", "", Nothing)
-            Assert.Equal("", File.ReadAllText("c:\whereclause.txt"))
+            Assert.Equal("", File.ReadAllText(WhereClauseFile))
             Assert.Equal({"Brown , Julia May", "Clark , Emma ", "Jones , Michael Lee", "Smith , John Adam", "Smithers , Sarah Ann"}, listed)
             Assert.Equal("", form.Textbox1.Text)
         End Using
@@ -39,6 +42,7 @@ Public Class Form1Tests
     ' listed customer (OK) or, given none, cancels; returns what the list showed.
     Private Shared Function Browse(ByVal form As Form1, ByVal lastName As String, ByVal firstName As String, ByVal pick As String) As String()
         Dim listed As String() = Nothing
+        File.Delete(WhereClauseFile)
         Using timer As New Timer With {.Interval = 200}
             AddHandler timer.Tick,
                 Sub()
